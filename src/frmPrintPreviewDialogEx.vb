@@ -1,0 +1,45 @@
+Public Class frmPrintPreviewDialogEx
+    Inherits PrintPreviewDialog
+
+    '기본 프린트 Dialog 는 탭으로 처리, Print PrintDialog 을 만들어서 그리고 Print 메쏘드를 실행해 주어야 합니다
+    Private ShowCounter As Boolean = True
+
+    ''' <summary>
+    ''' Runs only on the first Shown, so showing the dialog again does not add a second print
+    ''' button.
+    ''' </summary>
+    Private Sub myPrintPreview_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        If ShowCounter = True Then
+            Dim ts As ToolStrip = Me.Controls.Item(1)
+            'ToolStrip's Print Button을 변경해 주거나 새로 생성해 준다.
+            Dim oldBtt As ToolStripItem = ts.Items.Item("printToolStripButton")
+            With oldBtt
+                Dim printBtt As ToolStripItem = ts.Items.Add(.Text, .Image, AddressOf MyPrintItemClicked)
+                printBtt.DisplayStyle = ToolStripItemDisplayStyle.Image
+                ts.Items.Insert(0, printBtt)
+            End With
+
+            ts.Items.Remove(oldBtt)
+            ShowCounter = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The dialog writes the chosen printer and page range into the document's PrinterSettings,
+    ''' which Print then uses; Cancel prints nothing.
+    ''' </summary>
+    Private Sub MyPrintItemClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim doc As PrintDialog = New PrintDialog()
+        doc.Document = Me.Document
+
+        'Print Dialog에서는 PDF 출력옵션이 Printer로 되어있음.
+        doc.AllowSelection = False
+        doc.ShowNetwork = False
+        doc.AllowCurrentPage = True
+        doc.AllowSomePages = True
+        If doc.ShowDialog = DialogResult.OK Then
+            Me.Document.Print()
+        End If
+    End Sub
+
+End Class
