@@ -318,6 +318,19 @@ Public Class FrmLogin
         Return True
     End Function
 
+    ' 영구 오프라인 인증: the code from frmOffLinePermanent must carry this PC's ID (one of its MAC
+    ' addresses and the drive serial number, as GetMyPcID makes it).
+    Private Function OffLinePermanentCheck() As Boolean
+        Dim sData As String = Crypto.DecryptDES(GetLocalSetting("Login_OffLinePermanent", ""), gCryptoKey)
+        If GetParmData(sData, "elvevanCert") <> "8680" Then Return False
+        If GetParmData(sData, "APPID") <> Format(50, "000") Then Return False
+
+        Dim sValue As String = GetParmData(sData, "PCID")
+        Dim pc As New MyPC
+        If sValue.Length <= 12 OrElse sValue.Substring(12) <> m_sDriveSerialNumber Then Return False
+        Return pc.IsExistMacAddress(sValue.Substring(0, 12))
+    End Function
+
     Private Sub WriteFileCertification(ByVal sData As String)
         Dim sEncData, sOffDate, sEDate As String
 

@@ -46,8 +46,9 @@ Public Class frmDataBackup
         Dim sFileName As String
         For i As Integer = 0 To arList.Length - 1
 
-            ' Keeps the part after the last backslash, so C:\B\AMS-x.db shows as AMS-x.db.
-            sFileName = arList(i).Substring(arList(i).LastIndexOf("\") + 1)
+            ' Keeps the file name alone: C:\B\AMS-x.db shows as AMS-x.db, and so does B\DataBackup/AMS-x.db,
+            ' as Mono gives it.
+            sFileName = Path.GetFileName(arList(i))
             Me.lstFiles.Items.Add(sFileName)
         Next
 

@@ -1,0 +1,4 @@
+Public Class ucFindBox
+    Inherits System.Windows.Forms.UserControl
+
+End Class
