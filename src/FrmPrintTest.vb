@@ -28,6 +28,9 @@ Public Class FrmPrintTest
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        ' Mono's PrintPreviewControl leaves its preview controller on the document, so the printer
+        ' controller is set again, as .NET Framework has it.
+        PrintDocument1.PrintController = New PrintControllerWithStatusDialog(New System.Drawing.Printing.StandardPrintController)
         PrintDocument1.Print()
     End Sub
 

@@ -24,6 +24,24 @@ Public Class FormsTests
     End Sub
 
     <Fact>
+    Public Sub AssetCard_PrintButtonAfterPreview_LeavesAPdf()
+        Dim sPdfDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim nBefore As Integer = If(Directory.Exists(sPdfDir), Directory.GetFiles(sPdfDir).Length, 0)
+        Using f As New FrmPrintTest
+            f.Show()
+            f.PrintPreviewControl1.Refresh()
+            f.Button2.PerformClick()
+        End Using
+
+        ' The CUPS PDF printer writes the file a moment after the job.
+        For i As Integer = 1 To 100
+            If Directory.Exists(sPdfDir) AndAlso Directory.GetFiles(sPdfDir).Length > nBefore Then Return
+            Threading.Thread.Sleep(200)
+        Next
+        Assert.Fail("no PDF in " & sPdfDir)
+    End Sub
+
+    <Fact>
     Public Sub Controls_EnterInDate_MovesToNextControl()
         Using f As New frmElvevanControls
             f.Show()
