@@ -60,6 +60,7 @@ Public Class DbPatchTests
         Answer(DialogResult.OK)
         Assert.False(AppInit1())
         Assert.Contains("버전이 높아", Seen.Last())
+        Assert.Equal(7L, Version())
 
         Sql("UPDATE dbversion SET ver = 1")
         Answer(DialogResult.No)
