@@ -48,7 +48,7 @@ Public Class LoginTests
         f.btnOK.PerformClick()
 
         Assert.Equal("000001", g_LoginUser.UserCode)
-        Assert.DoesNotContain("secret1", File.ReadAllText(Path.Combine(AppDir, "LocalSetting.xml")))
+        Assert.DoesNotContain("secret1", File.ReadAllText(SettingsFile))
         Assert.NotEmpty(Setting("Login_Passwd"))
         Assert.Equal("secret1", ShowLogin().txtPassword.Text)
     End Sub

@@ -13,6 +13,7 @@ Public MustInherit Class TestApp
 
     Protected ReadOnly AppDir As String = Path.Combine(Path.GetTempPath(), "ams-" & Guid.NewGuid().ToString("N"))
     Protected ReadOnly DbFile As String = Path.Combine(AppDir, "DBS", "dbMain.db")
+    Protected ReadOnly SettingsFile As String = Path.Combine(AppDir, "LocalSetting.xml")
     Private WithEvents m_Timer As New Timer With {.Interval = 100}
     Private ReadOnly m_Answers As New Queue(Of DialogResult)
     Private ReadOnly m_Answered As New List(Of Form)
@@ -33,7 +34,7 @@ Public MustInherit Class TestApp
     End Sub
 
     Protected Sub Settings(ByVal ParamArray pairs() As String)
-        Dim cfg As New mjXmlConfig.XmlConfig(Path.Combine(AppDir, "LocalSetting.xml"))
+        Dim cfg As New mjXmlConfig.XmlConfig(SettingsFile)
         For i As Integer = 0 To pairs.Length - 1 Step 2
             cfg.SetValue(pairs(i), pairs(i + 1))
         Next
@@ -41,13 +42,18 @@ Public MustInherit Class TestApp
     End Sub
 
     Protected Function Setting(ByVal sKey As String) As String
-        Return New mjXmlConfig.XmlConfig(Path.Combine(AppDir, "LocalSetting.xml")).GetValue(sKey, Nothing)
+        Return New mjXmlConfig.XmlConfig(SettingsFile).GetValue(sKey, Nothing)
+    End Function
+
+    Private Function OpenDb() As SQLiteConnection
+        Dim conn As New SQLiteConnection("Data Source=" & DbFile & ";Password=DB_PASSWORD")
+        conn.Open()
+        Return conn
     End Function
 
     ''' <summary>Runs SQL on the encrypted database file and gives the first value.</summary>
     Protected Function Sql(ByVal sSql As String) As Object
-        Using conn As New SQLiteConnection("Data Source=" & DbFile & ";Password=DB_PASSWORD")
-            conn.Open()
+        Using conn As SQLiteConnection = OpenDb()
             Using cmd As New SQLiteCommand(sSql, conn)
                 Return cmd.ExecuteScalar()
             End Using
@@ -56,8 +62,7 @@ Public MustInherit Class TestApp
 
     Protected Function Columns(ByVal sTable As String) As List(Of String)
         Dim cols As New List(Of String)
-        Using conn As New SQLiteConnection("Data Source=" & DbFile & ";Password=DB_PASSWORD")
-            conn.Open()
+        Using conn As SQLiteConnection = OpenDb()
             Using cmd As New SQLiteCommand("PRAGMA table_info(" & sTable & ")", conn), dr = cmd.ExecuteReader()
                 While dr.Read()
                     cols.Add(dr("name").ToString())
