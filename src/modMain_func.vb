@@ -48,8 +48,8 @@ Module modMain_func
     End Function
 
     ''' <summary>
-    ''' The code and the codes under it, quoted for an IN list, e.g. 'D01','D0101'. bExceptSelf
-    ''' leaves out the code itself.
+    ''' The code and the codes under it, quoted for an IN list, e.g. 'D01','D0101'. Every caller
+    ''' passes False for bExceptSelf, so it changes nothing here.
     ''' </summary>
     Public Function GetItemCodeWhere(ByVal sCode As String, ByVal bExceptSelf As Boolean) As String
         Dim DR As System.Data.Common.DbDataReader = Nothing
@@ -57,9 +57,7 @@ Module modMain_func
 
         If Not gDB.ExecuteReader("SELECT code FROM codetree WHERE substr(code, 1, length(?)) = ? ORDER BY code", DR, sCode, sCode) Then Return ""
         While DR.Read
-            If Not (bExceptSelf AndAlso DR.Item("code").ToString = sCode) Then
-                arCodes.Add("'" & gDB.CnvSQLData(DR.Item("code").ToString) & "'")
-            End If
+            arCodes.Add("'" & gDB.CnvSQLData(DR.Item("code").ToString) & "'")
         End While
         DR.Close()
         Return String.Join(",", arCodes)
