@@ -10,6 +10,13 @@ Public Class frmPrintPreviewDialogEx
     ''' </summary>
     Private Sub myPrintPreview_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If ShowCounter = True Then
+            'Mono의 PrintPreviewDialog는 ToolStrip 대신 ToolBar를 가지며, 첫 번째 Button이 Print 입니다.
+            If TypeOf Me.Controls.Item(0) Is ToolBar Then
+                Dim tb As ToolBar = Me.Controls.Item(0)
+                AddHandler tb.ButtonClick, Sub(s As Object, a As ToolBarButtonClickEventArgs) If a.Button Is tb.Buttons(0) Then MyPrintItemClicked(s, a)
+                ShowCounter = False
+                Exit Sub
+            End If
             Dim ts As ToolStrip = Me.Controls.Item(1)
             'ToolStrip's Print Button을 변경해 주거나 새로 생성해 준다.
             Dim oldBtt As ToolStripItem = ts.Items.Item("printToolStripButton")
@@ -38,6 +45,9 @@ Public Class frmPrintPreviewDialogEx
         doc.AllowCurrentPage = True
         doc.AllowSomePages = True
         If doc.ShowDialog = DialogResult.OK Then
+            ' Mono's PrintPreviewControl leaves its preview controller on the document, so the
+            ' printer controller is set again, as FrmPrintTest.Button2_Click does.
+            Me.Document.PrintController = New PrintControllerWithStatusDialog(New System.Drawing.Printing.StandardPrintController)
             Me.Document.Print()
         End If
     End Sub

@@ -23,22 +23,30 @@ Public Class FormsTests
         End Using
     End Sub
 
+    Private Shared ReadOnly PdfDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+
+    Private Shared Function PdfCount() As Integer
+        Return If(Directory.Exists(PdfDir), Directory.GetFiles(PdfDir).Length, 0)
+    End Function
+
+    ''' <summary>The CUPS PDF printer writes the file a moment after the job.</summary>
+    Private Shared Sub AssertNewPdf(ByVal nBefore As Integer)
+        For i As Integer = 1 To 100
+            If PdfCount() > nBefore Then Return
+            Threading.Thread.Sleep(200)
+        Next
+        Assert.Fail("no PDF in " & PdfDir)
+    End Sub
+
     <Fact>
     Public Sub AssetCard_PrintButtonAfterPreview_LeavesAPdf()
-        Dim sPdfDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim nBefore As Integer = If(Directory.Exists(sPdfDir), Directory.GetFiles(sPdfDir).Length, 0)
+        Dim nBefore As Integer = PdfCount()
         Using f As New FrmPrintTest
             f.Show()
             f.PrintPreviewControl1.Refresh()
             f.Button2.PerformClick()
         End Using
-
-        ' The CUPS PDF printer writes the file a moment after the job.
-        For i As Integer = 1 To 100
-            If Directory.Exists(sPdfDir) AndAlso Directory.GetFiles(sPdfDir).Length > nBefore Then Return
-            Threading.Thread.Sleep(200)
-        Next
-        Assert.Fail("no PDF in " & sPdfDir)
+        AssertNewPdf(nBefore)
     End Sub
 
     <Fact>
@@ -71,5 +79,33 @@ Public Class FormsTests
 
         f.Close()
         Assert.Empty(Application.OpenForms)
+    End Sub
+
+    <Fact>
+    Public Sub MainWindow_PrintPreview_PrintButtonAsksBeforePrinting()
+        Assert.True(AppInit1())
+        Dim f As New frmMain
+        f.Show()
+        Dim nBefore As Integer = PdfCount()
+        Dim nPrintedOnCancel As Integer = -1
+        ' Once the preview is drawn, the toolbar's print button is answered Cancel and then OK.
+        Answer(Sub(dlg As Form)
+                   Dim preview As PrintPreviewDialog = dlg
+                   preview.PrintPreviewControl.Refresh()
+                   Dim nPrinted As Integer = 0
+                   AddHandler preview.Document.BeginPrint, Sub() nPrinted += 1
+                   Dim tb As ToolBar = dlg.Controls.OfType(Of ToolBar)().Single()
+                   Dim click As New ToolBarButtonClickEventArgs(tb.Buttons(0))
+                   Raise(tb, "OnButtonClick", click)
+                   nPrintedOnCancel = nPrinted
+                   Raise(tb, "OnButtonClick", click)
+                   dlg.Close()
+               End Sub)
+        Answer(DialogResult.Cancel, DialogResult.OK)
+        f.mnuPrintPreview.PerformClick()
+
+        Assert.Equal({"frmPrintPreviewDialogEx||", "DialogForm|Print|", "DialogForm|Print|"}, Seen)
+        Assert.Equal(0, nPrintedOnCancel)
+        AssertNewPdf(nBefore)
     End Sub
 End Class

@@ -15,7 +15,7 @@ Public MustInherit Class TestApp
     Protected ReadOnly DbFile As String = Path.Combine(AppDir, "DBS", "dbMain.db")
     Protected ReadOnly SettingsFile As String = Path.Combine(AppDir, "LocalSetting.xml")
     Private WithEvents m_Timer As New Timer With {.Interval = 100}
-    Private ReadOnly m_Answers As New Queue(Of DialogResult)
+    Private ReadOnly m_Answers As New Queue(Of Object)
     Private ReadOnly m_Answered As New List(Of Form)
     ''' <summary>Each answered box or dialog as "type|title|message".</summary>
     Protected ReadOnly Seen As New List(Of String)
@@ -82,6 +82,14 @@ Public MustInherit Class TestApp
         Next
     End Sub
 
+    ''' <summary>
+    ''' Answers the next dialog by running this on it after the timer's tick, so that the dialogs
+    ''' it opens are answered in turn; it closes the dialog itself.
+    ''' </summary>
+    Protected Sub Answer(ByVal act As Action(Of Form))
+        m_Answers.Enqueue(act)
+    End Sub
+
     Private Sub m_Timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles m_Timer.Tick
         If Application.OpenForms.Count = 0 Then Return
         Dim f As Form = Application.OpenForms(Application.OpenForms.Count - 1)
@@ -89,7 +97,8 @@ Public MustInherit Class TestApp
         Dim fi As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         Seen.Add(f.GetType().Name & "|" & f.Text & "|" & If(fi Is Nothing, "", fi.GetValue(f)))
         m_Answered.Add(f)
-        f.DialogResult = If(m_Answers.Count > 0, m_Answers.Dequeue(), DialogResult.Cancel)
+        Dim a As Object = If(m_Answers.Count > 0, m_Answers.Dequeue(), DialogResult.Cancel)
+        If TypeOf a Is Action(Of Form) Then f.BeginInvoke(a, f) Else f.DialogResult = a
     End Sub
 
     ''' <summary>Raises a control's protected On... event method, as a user's action would.</summary>
