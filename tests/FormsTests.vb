@@ -62,11 +62,16 @@ Public Class FormsTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub MainWindow_MenuOpensEachForm()
+    Private Function ShowMain() As frmMain
         Assert.True(AppInit1())
         Dim f As New frmMain
         f.Show()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub MainWindow_MenuOpensEachForm()
+        Dim f As frmMain = ShowMain()
         Assert.Equal(g_sAppName, f.Text)
 
         Answer(DialogResult.Cancel)
@@ -83,9 +88,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub MainWindow_PrintPreview_PrintButtonAsksBeforePrinting()
-        Assert.True(AppInit1())
-        Dim f As New frmMain
-        f.Show()
+        Dim f As frmMain = ShowMain()
         Dim nBefore As Integer = PdfCount()
         Dim nPrintedOnCancel As Integer = -1
         ' Once the preview is drawn, the toolbar's print button is answered Cancel and then OK.
