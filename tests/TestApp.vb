@@ -91,9 +91,8 @@ Public MustInherit Class TestApp
     End Sub
 
     Private Sub m_Timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles m_Timer.Tick
-        If Application.OpenForms.Count = 0 Then Return
-        Dim f As Form = Application.OpenForms(Application.OpenForms.Count - 1)
-        If Not f.Modal OrElse m_Answered.Contains(f) Then Return
+        Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(o) o.Modal)
+        If f Is Nothing OrElse m_Answered.Contains(f) Then Return
         Dim fi As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         Seen.Add(f.GetType().Name & "|" & f.Text & "|" & If(fi Is Nothing, "", fi.GetValue(f)))
         m_Answered.Add(f)
