@@ -144,7 +144,7 @@ Public Class FrmPrintTest
                         e.Graphics.FillRectangle(Brushes.LightGray, rtCol)
                         e.Graphics.DrawString(arEntry(i - 1, 1), fn1, Brushes.Black, rtCol, m_oStringFormat)
                     Else
-                        e.Graphics.DrawString(m_sDatas(i - 1, 0), fn1, Brushes.Black, rtCol, m_oStringFormat)
+                        e.Graphics.DrawString(m_sDatas(i - 1, 1), fn1, Brushes.Black, rtCol, m_oStringFormat)
 
                     End If
                     e.Graphics.DrawRectangle(Pens.Black, rtCol)

@@ -107,6 +107,7 @@ Public Class frmDataBackup
             File.Copy(sSourcePath, sTargetPath, True)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "복원 오류")
+            MainDBOpen()
             Return
         End Try
 
@@ -119,6 +120,7 @@ Public Class frmDataBackup
             File.Copy(sSourcePath, sTargetPath, True)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "복원 오류")
+            MainDBOpen()
             Return
         End Try
 

@@ -62,6 +62,8 @@ Module modMain_dbPatch
                         rtn = False
                     Else
                         If Patching(oCurVer) = False Then
+                            ' Removing the marker lets a later start try the upgrade again.
+                            gDB.ExecuteNonQuery("DELETE FROM dbversion WHERE dbid = 'main_1'")
                             rtn = False
                         Else
                             ' Turning the marker into a 'main' row makes the next MAX(ver) for
@@ -391,10 +393,16 @@ Module modMain_dbPatch
         ' Rows keep their code values, so existing log keys stay the same and AUTOINCREMENT
         ' continues above the highest copied code.
         sSql = "INSERT INTO `assets_log2` SELECT * FROM assets_log"
-        gDB.ExecuteNonQuery(sSql)
+        If gDB.ExecuteNonQuery(sSql) < 0 Then
+            rtn = False
+            Return rtn
+        End If
 
         sSql = "INSERT INTO `stocktaking_log2` SELECT * FROM stocktaking_log"
-        gDB.ExecuteNonQuery(sSql)
+        If gDB.ExecuteNonQuery(sSql) < 0 Then
+            rtn = False
+            Return rtn
+        End If
 
         ' The old tables are dropped only after their rows are copied. Reversing the order would
         ' lose the log data.

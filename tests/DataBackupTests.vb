@@ -45,4 +45,18 @@ Public Class DataBackupTests
         Assert.Empty(BeforeRestoreCopies())
         Assert.Equal(before, File.ReadAllBytes(DbFile))
     End Sub
+
+    <Fact>
+    Public Sub Restore_OfAFileGoneMissing_ReopensTheDatabase()
+        Dim f As frmDataBackup = ShowBackup()
+        Answer(DialogResult.OK)
+        f.btnBackup.PerformClick()
+        File.Delete(Path.Combine(AppDir, "DBS", "DataBackup", f.lstFiles.Items(0)))
+        f.lstFiles.SelectedIndex = 0
+        Answer(DialogResult.Yes, DialogResult.OK)
+        f.btnRestore.PerformClick()
+
+        Assert.Contains("|복원 오류|", Seen.Last())
+        Assert.Equal(1L, gDB.ExecuteScalar("SELECT COUNT(*) FROM local_user WHERE loginid = 'ADMIN'"))
+    End Sub
 End Class

@@ -36,16 +36,21 @@ Public Class DbPatchTests
         Assert.Equal(0L, Sql("SELECT COUNT(*) FROM dbversion WHERE dbid='main_1'"))
     End Sub
 
-    <Fact>
-    Public Sub Version5_Rebuild_KeepsLogRows()
+    ''' <summary>A version 5 database whose assets_log has this many columns, with one row in each log.</summary>
+    Private Sub MakeVersion5(ByVal nAssetsLogColumns As Integer)
         Dim cols = Function(n As Integer) String.Join(",", Enumerable.Range(2, n - 1).Select(Function(i) "c" & i & " DEFAULT 0"))
         Sql("CREATE TABLE dbversion (dbid VARCHAR(10), ver INTEGER, rgster VARCHAR(50));" &
             "INSERT INTO dbversion VALUES ('main', 5, '');" &
-            "CREATE TABLE assets_log (code INTEGER PRIMARY KEY AUTOINCREMENT," & cols(38) & ");" &
+            "CREATE TABLE assets_log (code INTEGER PRIMARY KEY AUTOINCREMENT," & cols(nAssetsLogColumns) & ");" &
             "CREATE TABLE stocktaking_log (code INTEGER PRIMARY KEY AUTOINCREMENT," & cols(21) & ");" &
             "INSERT INTO assets_log (code, c3) VALUES (7, 'PC');" &
             "INSERT INTO stocktaking_log (code, c4) VALUES (9, '2026-12-01');")
         Answer(DialogResult.Yes)
+    End Sub
+
+    <Fact>
+    Public Sub Version5_Rebuild_KeepsLogRows()
+        MakeVersion5(38)
 
         Assert.True(AppInit1())
         gDB.DBClose(True)
@@ -86,5 +91,17 @@ Public Class DbPatchTests
         Assert.False(AppInit1())
         gDB.DBClose(True)
         Assert.Equal(1L, Version())
+        Assert.Equal(0L, Sql("SELECT COUNT(*) FROM dbversion WHERE dbid='main_1'"))
+    End Sub
+
+    <Fact>
+    Public Sub Version5_FailingCopy_KeepsTheOldLogTables()
+        MakeVersion5(37)
+
+        Assert.False(AppInit1())
+        gDB.DBClose(True)
+        Assert.Equal("PC", Sql("SELECT c3 FROM assets_log WHERE code = 7"))
+        Assert.Equal("2026-12-01", Sql("SELECT c4 FROM stocktaking_log WHERE code = 9"))
+        Assert.Equal(5L, Version())
     End Sub
 End Class
