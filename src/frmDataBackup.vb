@@ -2,7 +2,7 @@ Imports System.IO
 
 Public Class frmDataBackup
 
-    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
 
@@ -24,7 +24,7 @@ Public Class frmDataBackup
         ShowFiles()
     End Sub
 
-    Private Sub frmOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDataBackup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = My.Forms.frmMain.Icon
 
         InitControls()
