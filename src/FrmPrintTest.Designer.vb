@@ -23,18 +23,18 @@ Partial Class FrmPrintTest
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.PrintDocument1 = New System.Drawing.Printing.PrintDocument()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.btnPrint = New System.Windows.Forms.Button()
         Me.PrintPreviewControl1 = New System.Windows.Forms.PrintPreviewControl()
         Me.SuspendLayout()
         '
-        'Button2
+        'btnPrint
         '
-        Me.Button2.Location = New System.Drawing.Point(521, 12)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(149, 46)
-        Me.Button2.TabIndex = 2
-        Me.Button2.Text = "Button2"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.btnPrint.Location = New System.Drawing.Point(521, 12)
+        Me.btnPrint.Name = "btnPrint"
+        Me.btnPrint.Size = New System.Drawing.Size(149, 46)
+        Me.btnPrint.TabIndex = 2
+        Me.btnPrint.Text = "Button2"
+        Me.btnPrint.UseVisualStyleBackColor = True
         '
         'PrintPreviewControl1
         '
@@ -52,13 +52,13 @@ Partial Class FrmPrintTest
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(682, 720)
         Me.Controls.Add(Me.PrintPreviewControl1)
-        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.btnPrint)
         Me.Name = "FrmPrintTest"
         Me.Text = "인쇄 Test"
         Me.ResumeLayout(False)
 
     End Sub
     Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
-    Friend WithEvents Button2 As Button
+    Friend WithEvents btnPrint As Button
     Friend WithEvents PrintPreviewControl1 As PrintPreviewControl
 End Class

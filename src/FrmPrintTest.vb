@@ -27,7 +27,7 @@ Public Class FrmPrintTest
         m_oStringFormat.Trimming = StringTrimming.EllipsisCharacter
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         ' Mono's PrintPreviewControl leaves its preview controller on the document, so the printer
         ' controller is set again, as .NET Framework has it.
         PrintDocument1.PrintController = New PrintControllerWithStatusDialog(New System.Drawing.Printing.StandardPrintController)

@@ -44,7 +44,7 @@ Public Class FormsTests
         Using f As New FrmPrintTest
             f.Show()
             f.PrintPreviewControl1.Refresh()
-            f.Button2.PerformClick()
+            f.btnPrint.PerformClick()
         End Using
         AssertNewPdf(nBefore)
     End Sub
