@@ -11,15 +11,15 @@ Module modMain_dbPatch
     Public Function ChkDBpatch() As Boolean
         Dim rtn As Boolean = False
         Dim sSql As String = "SELECT MAX(ver) FROM dbversion WHERE dbid='main'"
-        Dim oCurVer As Integer = gDB.ExecuteScalar(sSql)
+        Dim nCurVer As Integer = gDB.ExecuteScalar(sSql)
         ' The literal 6 here, in both messages, in the marker insert and in the final update is
         ' the same target version. All of them must change together when a patch step is added.
-        If oCurVer = 6 Then
+        If nCurVer = 6 Then
             rtn = True
-        ElseIf oCurVer > 6 Then
+        ElseIf nCurVer > 6 Then
             MyWarning("접속중인 데이터베이스의 버전이 높아 현재버전과 호환되지 않습니다." & ControlChars.CrLf & ControlChars.CrLf & _
                     "상위버전의 프로그램을 재설치하시기 바랍니다." & ControlChars.CrLf & ControlChars.CrLf & _
-                    "▶설치 된 DB버전:" & oCurVer & ControlChars.CrLf & _
+                    "▶설치 된 DB버전:" & nCurVer & ControlChars.CrLf & _
                     "▶사용가능 DB버전:" & 6 & ControlChars.CrLf & ControlChars.CrLf & _
                     "문의전화: 1500-0000 Example 고객지원실", "자산관리Pro v" & GetThisVersion())
             rtn = False
@@ -29,7 +29,7 @@ Module modMain_dbPatch
             If MyYesNo("▣▣▣ DB구조 업데이트 ▣▣▣" & ControlChars.CrLf & ControlChars.CrLf & _
                  "설치된 DB보다 높은 버전의 프로그램을 실행하였습니다." & ControlChars.CrLf & ControlChars.CrLf & _
                  "DB를 업데이트하거나, 호환되는 하위버전 프로그램을 재설치하셔야 합니다." & ControlChars.CrLf & ControlChars.CrLf & _
-                 "▶설치 된 DB버전:" & oCurVer & ControlChars.CrLf & _
+                 "▶설치 된 DB버전:" & nCurVer & ControlChars.CrLf & _
                  "▶업데이트 DB버전:" & 6 & ControlChars.CrLf & ControlChars.CrLf & _
                  "지금 DB를 업데이트하시겠습니까?", "자산관리Pro v" & GetThisVersion(), False) = DialogResult.No Then
                 rtn = False
@@ -61,7 +61,7 @@ Module modMain_dbPatch
                         MyWarning("DB업데이트 준비중 오류가 발생했습니다.", "")
                         rtn = False
                     Else
-                        If Patching(oCurVer) = False Then
+                        If Patching(nCurVer) = False Then
                             ' Removing the marker lets a later start try the upgrade again.
                             gDB.ExecuteNonQuery("DELETE FROM dbversion WHERE dbid = 'main_1'")
                             rtn = False
